@@ -4,8 +4,8 @@ Public Class Form14
     Private Sub MSDSInfoBindingNavigatorSaveItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MSDSInfoBindingNavigatorSaveItem.Click
         ' Validate first so the control being edited pushes its value into the row. The
         ' date-entered picker only updates on validation, so without this the last change would
-        ' not be saved.
-        Me.Validate()
+        ' not be saved. ValidateChildren, because Mono's Validate does nothing.
+        Me.ValidateChildren()
         Me.MSDSInfoBindingSource.EndEdit()
         ' Writes every added, changed or deleted row in the table back to the database, not just
         ' the current one.
