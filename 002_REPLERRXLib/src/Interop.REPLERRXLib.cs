@@ -157,7 +157,7 @@ namespace REPLERRXLib {
     [System.Runtime.InteropServices.GuidAttribute("B177290B-B550-40EE-8920-2BD459A7E382")]
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
-    public class SQLReplErrorsClass : ISQLReplErrors, SQLReplErrors, _ReplErrorEvents_Event, System.Collections.IEnumerable {
+    public class SQLReplErrorsClass : SQLDISTXLib.ISQLReplErrors, SQLReplErrors, _ReplErrorEvents_Event, System.Collections.IEnumerable {
         
         /// <summary>
         /// Dispid -4 marks the COM enumerator. The custom marshaler wraps it as an IEnumerator, so
@@ -171,22 +171,39 @@ namespace REPLERRXLib {
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public virtual extern System.Collections.IEnumerator GetEnumerator();
         
+        [System.Runtime.InteropServices.DispIdAttribute(1)]
+        public virtual extern int Count {
+            [System.Runtime.InteropServices.DispIdAttribute(1)]
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            get;
+        }
+
         /// <summary>
         /// Strings go across as BSTRs. The dispids here must match those on ISQLReplErrors, because
         /// late-bound calls use them.
         /// </summary>
         [System.Runtime.InteropServices.DispIdAttribute(2)]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-        public virtual extern void AddReplError([System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] [System.Runtime.InteropServices.InAttribute()] string bstrDescription, [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] [System.Runtime.InteropServices.InAttribute()] string bstrSource, [System.Runtime.InteropServices.InAttribute()] int lErrorNumber, [System.Runtime.InteropServices.InAttribute()] ERRORSOURCE_TYPE ErrorSourceType, [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] [System.Runtime.InteropServices.InAttribute()] string bstrErrorNumberString);
+        public virtual extern void AddReplError([System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] [System.Runtime.InteropServices.InAttribute()] string bstrDescription, [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] [System.Runtime.InteropServices.InAttribute()] string bstrSource, [System.Runtime.InteropServices.InAttribute()] int lErrorNumber, [System.Runtime.InteropServices.InAttribute()] SQLDISTXLib.ERRORSOURCE_TYPE ErrorSourceType, [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] [System.Runtime.InteropServices.InAttribute()] string bstrErrorNumberString);
         
         [System.Runtime.InteropServices.DispIdAttribute(3)]
         [System.Runtime.InteropServices.TypeLibFuncAttribute(System.Runtime.InteropServices.TypeLibFuncFlags.FRestricted)]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public virtual extern void ClearErrors();
         
+        [System.Runtime.InteropServices.DispIdAttribute(0)]
+        public virtual extern SQLDISTXLib.ISQLReplError this[[System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Struct)] object varIndex] {
+            [System.Runtime.InteropServices.DispIdAttribute(0)]
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [return: System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)]
+            get;
+        }
+        
         [System.Runtime.InteropServices.DispIdAttribute(4)]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-        public virtual extern void Add([System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] [System.Runtime.InteropServices.InAttribute()] SQLReplError pISQLReplError);
+        public virtual extern void Add([System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] [System.Runtime.InteropServices.InAttribute()] SQLDISTXLib.ISQLReplError pISQLReplError);
+        
+        public virtual extern event _ReplErrorEvents_NotifyEventHandler Notify;
     }
     
     [System.Runtime.InteropServices.ComImportAttribute()]

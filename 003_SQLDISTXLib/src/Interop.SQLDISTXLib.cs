@@ -145,6 +145,43 @@ namespace SQLDISTXLib
         private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint = null;
     }
 
+    sealed partial class _SQLDistributionEvents_EventProvider
+    {
+        /// <summary>
+        /// Dispose runs this through reflection: it unadvises every sink still listed and releases
+        /// the connection point.
+        /// </summary>
+        ~_SQLDistributionEvents_EventProvider()
+        {
+            System.Threading.Monitor.Enter(this);
+            try
+            {
+                if (this.m_ConnectionPoint != null)
+                {
+                    foreach (_SQLDistributionEvents_SinkHelper helper in this.m_aEventSinkHelpers)
+                    {
+                        this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+                    }
+                    Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                    this.m_ConnectionPoint = null;
+                    this.m_aEventSinkHelpers = null;
+                }
+            }
+            finally
+            {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
+    }
+
+    [ComEventInterface(typeof(_SQLDistributionEvents), typeof(_SQLDistributionEvents_EventProvider))]
+    [TypeLibType(TypeLibTypeFlags.FHidden)]
+    [ComVisible(false)]
+    public interface _SQLDistributionEvents_Event
+    {
+        event _SQLDistributionEvents_StatusEventHandler Status;
+    }
+
     [ComImport]
     [Guid("B372E863-8293-4950-99C2-D9C877895244")]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
@@ -199,6 +236,13 @@ namespace SQLDISTXLib
     }
 
     [ComImport]
+    [Guid("D4D04FBD-67BE-4B59-93F4-3D6E255891F2")]
+    [CoClass(typeof(SQLDistributionClass))]
+    public interface SQLDistribution : ISQLDistribution, _SQLDistributionEvents_Event
+    {
+    }
+
+    [ComImport]
     [Guid("99A65736-5E89-4FE0-B083-69E57025A6BC")]
     [TypeLibType(2)]
     [ClassInterface(ClassInterfaceType.None)]
@@ -235,6 +279,7 @@ namespace SQLDISTXLib
         [DispId(60)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern bool IsSnapshotRequired();
+        public virtual extern event _SQLDistributionEvents_StatusEventHandler Status;
     }
 
     public enum FILE_TRANSFER_TYPE
