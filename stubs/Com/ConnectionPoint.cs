@@ -6,7 +6,6 @@ using System.Collections.Generic;
 using System.Linq;
 using System.Reflection;
 using System.Runtime.InteropServices;
-using System.Runtime.InteropServices.ComTypes;
 
 namespace ComStandIn
 {
@@ -80,6 +79,20 @@ namespace ComStandIn
         }
     }
 
+    // The component's own declaration of IConnectionPointContainer: a connection point goes out as
+    // the pointer of its native object, so the caller's wrapper alone holds the reference it gets.
+    [ComVisible(true)]
+    [Guid("B196B284-BAB4-101A-B69C-00AA00341D07")]
+    [InterfaceType(ComInterfaceType.InterfaceIsIUnknown)]
+    public interface IConnectionPointContainer
+    {
+        [PreserveSig]
+        int EnumConnectionPoints(out IntPtr enumerator);
+
+        [PreserveSig]
+        int FindConnectionPoint(ref Guid eventInterface, out IntPtr connectionPoint);
+    }
+
     // A component's connection points, one for each event interface, found by its IID.
     public abstract class ConnectionPointContainer : IConnectionPointContainer
     {
@@ -92,16 +105,20 @@ namespace ComStandIn
             return point;
         }
 
-        public void EnumConnectionPoints(out IEnumConnectionPoints ppEnum)
+        public int EnumConnectionPoints(out IntPtr enumerator)
         {
-            throw new NotImplementedException();
+            enumerator = IntPtr.Zero;
+            return unchecked((int)0x80004001); // E_NOTIMPL
         }
 
-        public void FindConnectionPoint(ref Guid riid, out IConnectionPoint ppCP)
+        public int FindConnectionPoint(ref Guid eventInterface, out IntPtr connectionPoint)
         {
             ConnectionPoint point;
-            if (!points.TryGetValue(riid, out point)) throw new COMException("No connection point for " + riid, unchecked((int)0x80040200));
-            ppCP = (IConnectionPoint)Marshal.GetObjectForIUnknown(point.Pointer);
+            connectionPoint = IntPtr.Zero;
+            if (!points.TryGetValue(eventInterface, out point)) return unchecked((int)0x80040200); // CONNECT_E_NOCONNECTION
+            Marshal.AddRef(point.Pointer);
+            connectionPoint = point.Pointer;
+            return 0;
         }
     }
 }
