@@ -89,30 +89,12 @@ Public Class Form14Tests
 
     <Fact>
     Public Sub SearchByProductNameKeepsTheMatchingRows()
-        Dim expected = Db.Rows().Where(Function(r) r.ProductName.ToLowerInvariant().Contains("al")).Select(Function(r) r.MSDSID).ToList()
-        Dim form = Ui.OpenForm14()
-        Try
-            Ui.Run(Sub() form.Button5.PerformClick(), Ui.Search("AL"))
-            Assert.NotEmpty(expected)
-            Assert.Equal(expected, Db.Shown(form.WHMISTrainingDataSet.MSDSInfo).Select(Function(r) r.MSDSID).ToList())
-            Assert.True(form.ToolStripButton1.Visible)
-        Finally
-            Ui.Close(form)
-        End Try
+        AssertShowsOnly(Function(r) r.ProductName.ToLowerInvariant().Contains("al"), Function(f) f.Button5, Ui.Search("AL"))
     End Sub
 
     <Fact>
     Public Sub SearchBySupplierKeepsTheMatchingRows()
-        Dim expected = Db.Rows().Where(Function(r) Not r.IsSupplierNull() AndAlso r.Supplier.ToLowerInvariant().Contains("keystone")).Select(Function(r) r.MSDSID).ToList()
-        Dim form = Ui.OpenForm14()
-        Try
-            Ui.Run(Sub() form.Button6.PerformClick(), Ui.Search("keystone"))
-            Assert.NotEmpty(expected)
-            Assert.Equal(expected, Db.Shown(form.WHMISTrainingDataSet.MSDSInfo).Select(Function(r) r.MSDSID).ToList())
-            Assert.True(form.ToolStripButton1.Visible)
-        Finally
-            Ui.Close(form)
-        End Try
+        AssertShowsOnly(Function(r) Not r.IsSupplierNull() AndAlso r.Supplier.ToLowerInvariant().Contains("keystone"), Function(f) f.Button6, Ui.Search("keystone"))
     End Sub
 
     <Fact>
@@ -181,12 +163,18 @@ Public Class Form14Tests
 
     <Fact>
     Public Sub ShowOutdatedKeepsTheSheetsPreparedMoreThan1005DaysAgo()
+        AssertShowsOnly(Function(r) r.PreparationDate.AddDays(1005) < Date.Now, Function(f) f.Button4)
+    End Sub
+
+    ' Presses the button (after Select MSDS Folder, which reveals some of them), answering its
+    ' dialog, and checks that Form14 then holds exactly the rows that keep holds, with Clear Search.
+    Private Shared Sub AssertShowsOnly(ByVal keep As Func(Of WHMISTrainingDataSet.MSDSInfoRow, Boolean), ByVal button As Func(Of Form14, Button), ByVal ParamArray replies() As Action(Of Form))
+        Dim expected = Db.Rows().Where(keep).Select(Function(r) r.MSDSID).ToList()
+        Assert.NotEmpty(expected)
         Dim form = Ui.OpenForm14()
         Try
             Ui.SelectFolder(form)
-            Ui.Run(Sub() form.Button4.PerformClick())
-            Dim expected = Db.Rows().Where(Function(r) r.PreparationDate.AddDays(1005) < Date.Now).Select(Function(r) r.MSDSID).ToList()
-            Assert.NotEmpty(expected)
+            Ui.Run(Sub() button(form).PerformClick(), replies)
             Assert.Equal(expected, Db.Shown(form.WHMISTrainingDataSet.MSDSInfo).Select(Function(r) r.MSDSID).ToList())
             Assert.True(form.ToolStripButton1.Visible)
         Finally
