@@ -160,7 +160,7 @@ namespace SqlServerStandIn
             }
         }
 
-        public static string Rewrite(string statement, IDictionary<string, object> parameters)
+        static string Rewrite(string statement, IDictionary<string, object> parameters)
         {
             string sql = Regex.Replace(statement, @"\{\s*fn\s+NOW\s*\(\s*\)\s*\}", "datetime('now','localtime')", RegexOptions.IgnoreCase);
             sql = Regex.Replace(sql, @"\{\s*fn\s+CURDATE\s*\(\s*\)\s*\}", "date('now','localtime')", RegexOptions.IgnoreCase);
