@@ -8,9 +8,13 @@ Friend Module Ui
         Dim form As Form = Nothing
         Dim ready As New Threading.ManualResetEvent(False)
         Dim thread As New Threading.Thread(Sub()
-                                               form = New Form()
-                                               Dim handle As IntPtr = form.Handle
-                                               ready.Set()
+                                               ' Without a display the host fails here: the tests fail at once, not hang.
+                                               Try
+                                                   form = New Form()
+                                                   Dim handle As IntPtr = form.Handle
+                                               Finally
+                                                   ready.Set()
+                                               End Try
                                                Application.Run()
                                            End Sub)
         thread.IsBackground = True
