@@ -10,7 +10,7 @@ mkdir -p "$root/.data"
 if [ -z "${DISPLAY:-}" ]; then
   # A socket left by an Xvfb that is gone does not answer: reuse only a server that still runs,
   # else let a new Xvfb take the first free display and say which (-displayfd).
-  read -r xpid xdisplay 2>/dev/null < "$root/.data/xvfb"
+  read -r xpid xdisplay 2>/dev/null < "$root/.data/xvfb" || true # none noted yet
   if [ -z "${xpid:-}" ] || ! kill -0 "$xpid" 2>/dev/null; then
     : > "$root/.data/xvfb.display"
     nohup Xvfb -displayfd 1 -screen 0 1280x1024x24 > "$root/.data/xvfb.display" 2> "$root/.data/xvfb.log" &
