@@ -33,7 +33,8 @@ Public Class Form14
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Me.FolderBrowserDialog1.Description = "Select a folder, or create a new one to store MSDS"
-        Me.FolderBrowserDialog1.ShowDialog()
+        ' Cancel picks no folder, so the folder buttons stay hidden.
+        If Me.FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         ' 73 + 149 = 222 pixels, which clears the "Find Supplier Web Page" button at x = 252 that
         ' becomes visible below.
         Me.Button3.Width = 149
@@ -75,8 +76,8 @@ Public Class Form14
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         ' ShowDialog blocks until Dialog3 closes, so the search text is read only after the user
-        ' has finished typing it.
-        Dialog3.ShowDialog()
+        ' has finished typing it; Cancel runs no search.
+        If Dialog3.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dialog3.TextBox1.Focus()
         Me.ProductParameterNameToolStripTextBox.Text = Dialog3.TextBox1.Text
         Try
@@ -100,7 +101,7 @@ Public Class Form14
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Me.ToolStripButton1.Visible = True
-        Dialog3.ShowDialog()
+        If Dialog3.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dialog3.TextBox1.Focus()
 
         Me.CompanyParameterNameToolStripTextBox1.Text = Dialog3.TextBox1.Text
