@@ -18,9 +18,9 @@ namespace REPLERRXLib {
         /// The native component calls this through the connection point. If no delegate is set, the
         /// event is ignored.
         /// </summary>
-        public void Notify(AGENT_STATUS a, string b) {
+        public void Notify(AGENT_STATUS status, string Message) {
             if ((this.m_NotifyDelegate != null)) {
-                this.m_NotifyDelegate(a, b);
+                this.m_NotifyDelegate(status, Message);
             }
         }
         internal _ReplErrorEvents_SinkHelper() {
@@ -52,16 +52,16 @@ namespace REPLERRXLib {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                _ReplErrorEvents_SinkHelper _ReplErrorEvents_SinkHelper = new _ReplErrorEvents_SinkHelper();
+                _ReplErrorEvents_SinkHelper helper = new _ReplErrorEvents_SinkHelper();
                 int cookie = 0;
                 // Advise must succeed before the helper is kept. If it throws, nothing is added,
                 // and the cookie is kept for Unadvise.
-                this.m_ConnectionPoint.Advise(_ReplErrorEvents_SinkHelper, out cookie);
-                _ReplErrorEvents_SinkHelper.m_dwCookie = cookie;
+                this.m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
                 // The delegate is set after Advise. A Notify that arrives in between sees null and
                 // is dropped.
-                _ReplErrorEvents_SinkHelper.m_NotifyDelegate = NotifyDelegate;
-                this.m_aEventSinkHelpers.Add(_ReplErrorEvents_SinkHelper);
+                helper.m_NotifyDelegate = NotifyDelegate;
+                this.m_aEventSinkHelpers.Add(helper);
             }
             finally {
                 System.Threading.Monitor.Exit(this);
@@ -78,13 +78,13 @@ namespace REPLERRXLib {
                     for (
                     ; (sinkIndex < helperCount); 
                     sinkIndex = (sinkIndex + 1)) {
-                        _ReplErrorEvents_SinkHelper _ReplErrorEvents_SinkHelper = ((_ReplErrorEvents_SinkHelper)(this.m_aEventSinkHelpers[sinkIndex]));
+                        _ReplErrorEvents_SinkHelper helper = ((_ReplErrorEvents_SinkHelper)(this.m_aEventSinkHelpers[sinkIndex]));
                         // Delegate Equals compares target and method. Only the first match is
                         // removed, so a handler added twice needs two removals.
-                        if (((_ReplErrorEvents_SinkHelper.m_NotifyDelegate != null) 
-                                    && _ReplErrorEvents_SinkHelper.m_NotifyDelegate.Equals(NotifyDelegate))) {
+                        if (((helper.m_NotifyDelegate != null) 
+                                    && helper.m_NotifyDelegate.Equals(NotifyDelegate))) {
                             this.m_aEventSinkHelpers.RemoveAt(sinkIndex);
-                            this.m_ConnectionPoint.Unadvise(_ReplErrorEvents_SinkHelper.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             // helperCount was read before RemoveAt, so 1 here means the list is
                             // now empty. The connection point is released and both fields are
                             // reset, so the next add_Notify runs Init again.

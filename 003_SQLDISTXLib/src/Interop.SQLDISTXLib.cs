@@ -10,12 +10,12 @@ namespace SQLDISTXLib
     [ClassInterface(ClassInterfaceType.None)]
     public sealed class _SQLDistributionEvents_SinkHelper : _SQLDistributionEvents
     {
-        public STATUS_RETURN_CODE Status(string a, int b)
+        public STATUS_RETURN_CODE Status(string Message, int Percent)
         {
             if (this.m_StatusDelegate != null)
             {
                 // Returning CANCEL asks the distribution run to stop.
-                return this.m_StatusDelegate(a, b);
+                return this.m_StatusDelegate(Message, Percent);
             }
             // With no handler, the default value is SUCCESS (0), so the run is never cancelled.
             STATUS_RETURN_CODE ret = default(STATUS_RETURN_CODE);
