@@ -35,9 +35,8 @@ namespace REPLERRXLib {
         private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
         private void Init() {
             System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP;
-            // These values make up the same GUID as the Guid attribute on _ReplErrorEvents, so
-            // FindConnectionPoint looks up the point that raises Notify.
-            System.Guid tmp = new System.Guid(165970389, 6738, 17579, 176, 119, 149, 168, 160, 211, 80, 178);
+            // FindConnectionPoint looks up the point that raises Notify by the event interface's GUID.
+            System.Guid tmp = typeof(_ReplErrorEvents).GUID;
             this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp, out pCP);
             this.m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pCP));
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();

@@ -126,7 +126,7 @@ namespace SQLDISTXLib
             System.Runtime.InteropServices.ComTypes.IConnectionPoint tempConnectionPoint = null;
             // The connection point is looked up only on the first handler added after construction
             // or after the last handler was removed, and a fresh sink list is created with it.
-            Guid tmpGuid = new Guid(new byte[] { 0x63, 0xe8, 0x72, 0xb3, 0x93, 0x82, 0x50, 0x49, 0x99, 0xc2, 0xd9, 0xc8, 0x77, 0x89, 0x52, 0x44 });
+            Guid tmpGuid = typeof(_SQLDistributionEvents).GUID;
             this.m_ConnectionPointContainer.FindConnectionPoint(ref tmpGuid, out tempConnectionPoint);
             this.m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)tempConnectionPoint;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -199,7 +199,7 @@ namespace SQLDISTXLib
 
     [ComImport]
     [Guid("D4D04FBD-67BE-4B59-93F4-3D6E255891F2")]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     public interface ISQLDistribution
     {
         [DispId(32)]
@@ -244,7 +244,7 @@ namespace SQLDISTXLib
 
     [ComImport]
     [Guid("99A65736-5E89-4FE0-B083-69E57025A6BC")]
-    [TypeLibType(2)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ClassInterface(ClassInterfaceType.None)]
     [ComSourceInterfaces("SQLDISTXLib._SQLDistributionEvents\0\0")]
     public class SQLDistributionClass : ISQLDistribution, SQLDistribution, _SQLDistributionEvents_Event
@@ -339,7 +339,7 @@ namespace SQLDISTXLib
 
     [ComImport]
     [Guid("CFA5923D-FEB8-414E-A4F3-0869BA78495A")]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     public interface ISQLReplError
     {
         [DispId(1)]
@@ -355,27 +355,27 @@ namespace SQLDISTXLib
     }
 
     [ComImport]
-    [Guid("C1DBB920-C68A-464D-9024-6762ADBEDBBE"), TypeLibType(4160)]
+    [Guid("C1DBB920-C68A-464D-9024-6762ADBEDBBE"), TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     public interface ISQLReplErrors : IEnumerable
     {
         /// <summary>
         /// DispId -4 is the COM enumerator id; the custom marshaler turns the returned enumerator
         /// into an IEnumerator, so foreach works on the collection.
         /// </summary>
-        [DispId(-4), TypeLibFunc((short)1), MethodImpl(MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
+        [DispId(-4), TypeLibFunc(TypeLibFuncFlags.FRestricted), MethodImpl(MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         new IEnumerator GetEnumerator();
         [DispId(1)]
         int Count { [DispId(1), MethodImpl(MethodImplOptions.InternalCall)]  get; }
         [DispId(2), MethodImpl(MethodImplOptions.InternalCall)]
         void AddReplError([In, MarshalAs(UnmanagedType.BStr)] string bstrDescription, [In, MarshalAs(UnmanagedType.BStr)] string bstrSource, [In] int lErrorNumber, [In] ERRORSOURCE_TYPE ErrorSourceType, [In, MarshalAs(UnmanagedType.BStr)] string bstrErrorNumberString);
-        [TypeLibFunc((short)1), DispId(3), MethodImpl(MethodImplOptions.InternalCall)]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted), DispId(3), MethodImpl(MethodImplOptions.InternalCall)]
         void ClearErrors();
         /// <summary>
         /// DispId 0 makes this the default member; the index is passed as a VARIANT, so any value
         /// the component accepts can be used.
         /// </summary>
         [DispId(0)]
-        ISQLReplError this[[In, MarshalAs(UnmanagedType.Struct)] object varIndex] { [DispId(0), TypeLibFunc((short)0x40), MethodImpl(MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)]  get; }
+        ISQLReplError this[[In, MarshalAs(UnmanagedType.Struct)] object varIndex] { [DispId(0), TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)]  get; }
         [DispId(4), MethodImpl(MethodImplOptions.InternalCall)]
         void Add([In, MarshalAs(UnmanagedType.Interface)] ISQLReplError pISQLReplError);
     }
