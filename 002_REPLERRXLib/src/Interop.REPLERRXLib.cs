@@ -38,7 +38,7 @@ namespace REPLERRXLib {
             // FindConnectionPoint looks up the point that raises Notify by the event interface's GUID.
             System.Guid tmp = typeof(_ReplErrorEvents).GUID;
             this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp, out pCP);
-            this.m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pCP));
+            this.m_ConnectionPoint = pCP;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         public void add_Notify(_ReplErrorEvents_NotifyEventHandler NotifyDelegate) {

@@ -18,8 +18,7 @@ namespace SQLDISTXLib
                 return this.m_StatusDelegate(Message, Percent);
             }
             // With no handler, the default value is SUCCESS (0), so the run is never cancelled.
-            STATUS_RETURN_CODE ret = default(STATUS_RETURN_CODE);
-            return ret;
+            return default(STATUS_RETURN_CODE);
         }
 
         /// <summary>
@@ -128,7 +127,7 @@ namespace SQLDISTXLib
             // or after the last handler was removed, and a fresh sink list is created with it.
             Guid tmpGuid = typeof(_SQLDistributionEvents).GUID;
             this.m_ConnectionPointContainer.FindConnectionPoint(ref tmpGuid, out tempConnectionPoint);
-            this.m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)tempConnectionPoint;
+            this.m_ConnectionPoint = tempConnectionPoint;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
 
