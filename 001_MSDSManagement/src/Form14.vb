@@ -15,7 +15,7 @@ Public Class Form14
 
     Private Sub Form14_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MSDSInfoTableAdapter.Fill(Me.WHMISTrainingDataSet.MSDSInfo)
-        MessageBox.Show("To View Material Safety Data Sheets, click the" & Chr(13) & Chr(10) & "[Select MSDS Folder] button to browse to the" & Chr(13) & Chr(10) & "location of your files" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "The full version of this program will allow" & Chr(13) & Chr(10) & "users to add to the MSDS database" & Chr(13) & Chr(10) & "For demonstration purposes, users can only work" & Chr(13) & Chr(10) & "with the MSDS's supplied with this demo")
+        MessageBox.Show("To View Material Safety Data Sheets, click the" & vbCrLf & "[Select MSDS Folder] button to browse to the" & vbCrLf & "location of your files" & vbCrLf & vbCrLf & "The full version of this program will allow" & vbCrLf & "users to add to the MSDS database" & vbCrLf & "For demonstration purposes, users can only work" & vbCrLf & "with the MSDS's supplied with this demo")
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

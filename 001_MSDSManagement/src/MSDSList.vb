@@ -10,8 +10,6 @@ Public Class MSDSList
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim row As Integer
-        Dim col As Integer
         Dim ColI As Integer
         Dim RowI As Integer
 
