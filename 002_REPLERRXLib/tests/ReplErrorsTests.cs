@@ -1,4 +1,5 @@
-// Jobs R1 and R2 through Interop.REPLERRXLib, with the component played by the COM stand-in.
+// The error collection and its agent status events, through Interop.REPLERRXLib, with the component
+// played by the COM stand-in.
 using System;
 using System.Collections.Generic;
 using System.Linq;

@@ -1,4 +1,5 @@
-// Jobs D1 and D2 through Interop.SQLDISTXLib, with the control played by the COM stand-in.
+// Driving, following and cancelling a distribution through Interop.SQLDISTXLib, with the control
+// played by the COM stand-in.
 using System;
 using System.Collections.Generic;
 using System.Runtime.InteropServices;
